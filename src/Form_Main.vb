@@ -459,8 +459,6 @@ Public Class Form_Main
 
         tText.AppendLine()
         tText.AppendLine("Note: places = 1st to 3rd")
-
-        tText.AppendLine("Note: places = 1st to 3rd")
         SetAnalysisText(tText)
 
     End Sub
@@ -631,7 +629,7 @@ Public Class Form_Main
 
     End Sub
 
-    Private Sub cmdAnalyseForesight_Click(sender As Object, e As EventArgs) Handles cmdAnalyseForesight.Click
+    Private Sub cmdAnalyseForesight_Click(sender As Object, e As EventArgs) Handles cmdAnalyseForesight.Click, cmdAnalyseAll.Click
         AnalyseAll(_HorseCount, numMatchLevels.Value)
     End Sub
 

@@ -29,7 +29,8 @@ Public Class RaceCardRunner
 
     ''' <summary>
     ''' Goes through the property setters, so out-of-range values, including those read from a file,
-    ''' throw ArgumentOutOfRangeException.
+    ''' throw ArgumentOutOfRangeException; odds of -1, which version 1 and 2 files give, are held as
+    ''' "no odds".
     ''' </summary>
     Public Sub New(ByVal rHorseNumber As Integer, ByVal rOriginalPosition As Integer, ByVal rFinalPosition As Integer, ByVal rSelected As Boolean, ByVal rResult As Integer, ByVal rWinOdds As Double, ByVal rPlaceOdds As Double, ByVal rComment As String)
         HorseNumber = rHorseNumber
@@ -147,7 +148,7 @@ Public Class RaceCardRunner
             Return _WinOdds
         End Get
         Set(value As Double)
-            If value < 0 Then
+            If value < 0 AndAlso value <> -1 Then
                 Throw New ArgumentOutOfRangeException
             End If
 
@@ -160,7 +161,7 @@ Public Class RaceCardRunner
             Return _PlaceOdds
         End Get
         Set(value As Double)
-            If value < 0 Then
+            If value < 0 AndAlso value <> -1 Then
                 Throw New ArgumentOutOfRangeException
             End If
 
@@ -245,8 +246,8 @@ Public Class RaceCardRunner
     End Function
 
     Public Function GetWinOdds() As String
-        ' Zero odds mean none were entered, so they show blank.
-        If _WinOdds = 0 Then
+        ' Zero odds mean none were entered, and -1 none were held, so they show blank.
+        If _WinOdds <= 0 Then
             Return ""
         End If
 
@@ -276,7 +277,7 @@ Public Class RaceCardRunner
     End Function
 
     Public Function GetPlaceOdds() As String
-        If _PlaceOdds = 0 Then
+        If _PlaceOdds <= 0 Then
             Return ""
         End If
 
