@@ -68,15 +68,20 @@ Friend Module Harness
                         tSeen.Add(tDialog)
                         Dim tText = tDialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                         If tText IsNot Nothing Then tMessages.Add(CStr(tText.GetValue(tDialog)))
-                        If tNext >= rAnswers.Length Then Throw New InvalidOperationException("Unexpected dialog " & tDialog.Text)
                         tNext += 1
-                        rAnswers(tNext - 1)(tDialog)
+                        If tNext > rAnswers.Length Then
+                            ' An unexpected dialog is closed, and the count below fails the test.
+                            Dim tUnexpected = tDialog
+                            tUnexpected.BeginInvoke(Sub() tUnexpected.Close())
+                        Else
+                            rAnswers(tNext - 1)(tDialog)
+                        End If
                     Next
                 End Sub
             tTimer.Start()
             rAction()
         End Using
-        Assert.Equal(rAnswers.Length, tNext)
+        Assert.True(rAnswers.Length = tNext, String.Format("{0} dialogs answered of {1}: {2}", tNext, rAnswers.Length, String.Join("; ", tMessages)))
         Return tMessages
     End Function
 
@@ -84,7 +89,9 @@ Friend Module Harness
     ''' Clicks the dialog's button with this text, as a user would.
     ''' </summary>
     Public Function Click(ByVal rButtonText As String) As Action(Of Form)
-        Return Sub(rDialog) FindButton(rDialog, rButtonText).PerformClick()
+        ' Clicked once the timer's tick has returned, so a message box that the click opens is
+        ' answered in its turn.
+        Return Sub(rDialog) rDialog.BeginInvoke(Sub() FindButton(rDialog, rButtonText).PerformClick())
     End Function
 
     Private Function FindButton(ByVal rParent As Control, ByVal rText As String) As Button
