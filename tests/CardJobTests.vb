@@ -1,5 +1,3 @@
-Imports Infragistics.Win.UltraWinEditors
-
 ''' <summary>
 ''' Jobs 2 to 8: switching the card set, showing, adding, updating, deleting, finding and
 ''' filtering cards, through Form_Main's own buttons.
@@ -20,17 +18,6 @@ Public Class CardJobTests
         WriteCardFile("VERSION:4", EightRunner(1, 2), EightRunner(2, 3),
                       Card(3, "2026-3-3-15-0", False, Enumerable.Range(1, 9).Select(Function(x) Runner(x, x, If(x <= 4, x, 0))).ToArray()),
                       EightRunner(4, 2))
-    End Sub
-
-    Private Shared Sub FillValidCard(ByVal rCard As RaceProfiler.UC_RaceCard)
-        rCard.dteEvent.DateTime = New Date(2026, 5, 6)
-        rCard.cboTime.Text = "14:30"
-        rCard.txtCourse.Text = "Ascot, 'Old'"
-        For tIndex As Integer = 1 To 9
-            CType(rCard.Controls("txtH" & tIndex & "M"), UltraTextEditor).Text = "Evs"
-            CType(rCard.Controls("txtH" & tIndex & "R"), UltraTextEditor).Text = If(tIndex <= 4, tIndex.ToString, "")
-            CType(rCard.Controls("txtH" & tIndex & "N"), UltraTextEditor).Text = ""
-        Next
     End Sub
 
     <Fact>

@@ -38,6 +38,20 @@ Friend Module Harness
         Return String.Format("{0},{0},{1},False,{2},0,0", rOriginal, rFinal, rResult)
     End Function
 
+    ''' <summary>
+    ''' Fills the card dialog with a valid card: every runner "Evs", runners 1 to 4 placed 1st to 4th.
+    ''' </summary>
+    Public Sub FillValidCard(ByVal rCard As RaceProfiler.UC_RaceCard)
+        rCard.dteEvent.DateTime = New Date(2026, 5, 6)
+        rCard.cboTime.Text = "14:30"
+        rCard.txtCourse.Text = "Ascot, 'Old'"
+        For tIndex As Integer = 1 To 9
+            rCard.Controls("txtH" & tIndex & "M").Text = "Evs"
+            rCard.Controls("txtH" & tIndex & "R").Text = If(tIndex <= 4, tIndex.ToString, "")
+            rCard.Controls("txtH" & tIndex & "N").Text = ""
+        Next
+    End Sub
+
     Public Function OpenMain() As Form_Main
         Dim tForm As New Form_Main
         tForm.Show()
