@@ -90,15 +90,15 @@ Namespace Infragistics.Win.UltraWinGrid
         End Property
 
         ''' <summary>
-        ''' Adds the band's columns to the view, in display order by Header.VisiblePosition.
+        ''' Adds the band's columns to the view, in display order by Header.VisiblePosition; in card
+        ''' view each column is as wide as the band's cards.
         ''' </summary>
         Friend Sub AttachBand(ByVal rBand As UltraGridBand)
             rBand.Grid = Me
-            For Each tColumn In rBand.Columns
-                _View.Columns.Add(tColumn.ViewColumn)
-            Next
             For Each tColumn In rBand.Columns.OrderBy(Function(x) x.Header.VisiblePosition)
-                tColumn.ViewColumn.DisplayIndex = Math.Min(tColumn.Header.VisiblePosition, _View.Columns.Count - 1)
+                tColumn.Band = rBand
+                If rBand.CardView Then tColumn.ViewColumn.Width = rBand.CardSettings.Width
+                _View.Columns.Add(tColumn.ViewColumn)
             Next
         End Sub
 
@@ -118,21 +118,24 @@ Namespace Infragistics.Win.UltraWinGrid
         End Sub
 
         ''' <summary>
-        ''' The row's values in the order of the view's columns, matched to the data source's
-        ''' columns by key.
+        ''' The row's value in the data source's column of the key.
+        ''' </summary>
+        Private Function CellValue(ByVal rRow As UltraGridRow, ByVal rKey As String) As Object
+            Return CType(rRow.ListObject, UltraDataRow)(_DataSource.Band.Columns.FindIndex(Function(x) x.Key = rKey))
+        End Function
+
+        ''' <summary>
+        ''' The row's values in the order of the view's columns, matched by key.
         ''' </summary>
         Private Function CellValues(ByVal rRow As UltraGridRow) As Object()
-            Dim tDataRow = CType(rRow.ListObject, UltraDataRow)
-            Return DisplayLayout.Bands(0).Columns.Select(
-                Function(x) tDataRow(_DataSource.Band.Columns.FindIndex(Function(y) y.Key = x.Key))).ToArray()
+            Return _View.Columns.Cast(Of DataGridViewColumn).Select(Function(x) CellValue(rRow, x.Name)).ToArray()
         End Function
 
         Private Function MeetsFilters(ByVal rRow As UltraGridRow) As Boolean
             Dim tBand = DisplayLayout.Bands(0)
-            Dim tValues = CellValues(rRow)
             For tIndex As Integer = 0 To tBand.Columns.Count - 1
                 For Each tCondition In tBand.ColumnFilters(tIndex).FilterConditions
-                    If Not tCondition.Meets(tValues(tIndex)) Then Return False
+                    If Not tCondition.Meets(CellValue(rRow, tBand.Columns(tIndex).Key)) Then Return False
                 Next
             Next
             Return True
@@ -377,6 +380,7 @@ Namespace Infragistics.Win.UltraWinGrid
 
     Public Class UltraGridColumn
         Friend ReadOnly ViewColumn As DataGridViewTextBoxColumn
+        Friend Band As UltraGridBand
 
         Public ReadOnly Property Key As String
         Public ReadOnly Property Header As New ColumnHeader
@@ -391,7 +395,7 @@ Namespace Infragistics.Win.UltraWinGrid
                 Return ViewColumn.Width
             End Get
             Set(value As Integer)
-                ViewColumn.Width = value
+                If Band Is Nothing OrElse Not Band.CardView Then ViewColumn.Width = value
             End Set
         End Property
 
