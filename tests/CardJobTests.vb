@@ -168,7 +168,7 @@ Public Class CardJobTests
         WriteCards()
         Using tForm = OpenMain()
             Dim tView = CType(tForm.RaceCardGrid.Controls(0), DataGridView)
-            Dim tVisible = Function() String.Join(",", tView.Rows.Cast(Of DataGridViewRow).Where(Function(x) x.Visible).Select(Function(x) x.Cells(0).Value))
+            Dim tVisible = Function() String.Join(",", tView.Rows.Cast(Of DataGridViewRow).Where(Function(x) x.Visible).Select(Function(x) x.Cells("ID").Value))
             ' Card 4 is selected: runner 1 "-1", runner 2 "+1", as on card 1; card 2 differs.
             tForm.numFilter.Value = 2
             tForm.cmdFilter.PerformClick()
