@@ -334,7 +334,7 @@ Public Class Form_Main
         tText.AppendLine("")
         For tNum As Integer = 0 To 3
             ' The fractional tallies are shown as whole numbers.
-            tText.AppendLine(String.Format("Position {0}: {1} - with foresight {2}", tNum + 1, CInt(tWinnersPos(tNum) + 0.5), CInt(tWinnersForePos(tNum) + 0.5)))
+            tText.AppendLine(String.Format("Position {0}: {1} - with foresight {2}", tNum + 1, Int(tWinnersPos(tNum) + 0.5), Int(tWinnersForePos(tNum) + 0.5)))
         Next
 
 

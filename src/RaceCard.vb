@@ -58,8 +58,8 @@ Public Class RaceCard
                 EventDateTime = GetCsvFormatDate(lItemList(1))
                 Course = FromCsvFormat(lItemList(2))
                 NumberOfRunners = CInt(lItemList(3))
-                Dim lWinAmount As Double = CDbl(lItemList(4))
-                Dim lPlaceAmount As Double = CDbl(lItemList(5))
+                Dim lWinAmount As Double = Double.Parse(lItemList(4), Globalization.CultureInfo.InvariantCulture)
+                Dim lPlaceAmount As Double = Double.Parse(lItemList(5), Globalization.CultureInfo.InvariantCulture)
                 ' Version 2 stores one selection, its runner number plus win and place amounts,
                 ' and every card counts as a bet.
                 Dim lRunnerNumber As Integer = CInt(lItemList(6))
@@ -84,8 +84,8 @@ Public Class RaceCard
                 EventDateTime = GetCsvFormatDate(lItemList(1))
                 Course = FromCsvFormat(lItemList(2))
                 NumberOfRunners = CInt(lItemList(3))
-                Dim lWinAmount As Double = CDbl(lItemList(4))
-                Dim lPlaceAmount As Double = CDbl(lItemList(5))
+                Dim lWinAmount As Double = Double.Parse(lItemList(4), Globalization.CultureInfo.InvariantCulture)
+                Dim lPlaceAmount As Double = Double.Parse(lItemList(5), Globalization.CultureInfo.InvariantCulture)
                 Dim lRunnerNumber As Integer = CInt(lItemList(6))
                 ' Version 3 adds the Bet flag, moving runner data to offset 8.
                 Bet = CBool(lItemList(7))
@@ -119,8 +119,8 @@ Public Class RaceCard
                                                     CInt(lItemList(lItemOffset + 2)), 'Final Position
                                                     CBool(lItemList(lItemOffset + 3)), 'Selected
                                                     CInt(lItemList(lItemOffset + 4)), 'Result
-                                                    CDbl(lItemList(lItemOffset + 5)), 'WinOdds
-                                                    CDbl(lItemList(lItemOffset + 6)), 'PlaceOdds
+                                                    Double.Parse(lItemList(lItemOffset + 5), Globalization.CultureInfo.InvariantCulture), 'WinOdds
+                                                    Double.Parse(lItemList(lItemOffset + 6), Globalization.CultureInfo.InvariantCulture), 'PlaceOdds
                                                     FromCsvFormat(lItemList(lItemOffset + 7)))) 'Comment
                 Next
 

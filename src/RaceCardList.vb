@@ -175,7 +175,7 @@ Public Class RaceCardList
             If x.EventDateTime <> y.EventDateTime Then
                 Return If(x.EventDateTime > y.EventDateTime, 1, -1)
             Else
-                Return If(x.ID > y.ID, 1, -1)
+                Return x.ID.CompareTo(y.ID)
             End If
         End Function
     End Class

@@ -15,10 +15,10 @@ Public Class RaceCardRunner
 
     ''' <summary>
     ''' Writes fields directly, bypassing the range checks: FinalPosition 0 marks the runner empty,
-    ''' and horse number -1 lies outside the setter range.
+    ''' and horse number 0 means none set.
     ''' </summary>
     Public Sub New(ByVal rPosition As Integer)
-        _HorseNumber = -1
+        _HorseNumber = 0
         _OriginalPosition = rPosition
         _FinalPosition = 0
         _Result = 0
@@ -323,7 +323,7 @@ Public Class RaceCardRunner
     Public Function ToCSV() As String
         ' Field order must match the version 4 reader in RaceCard; the comment is wrapped in
         ' single quotes.
-        Return String.Format("{0},{1},{2},{3},{4},{5},{6},'{7}'", _HorseNumber, OriginalPosition, FinalPosition, Selected, Result, _WinOdds, _PlaceOdds, Comment.ToCsvFormat)
+        Return String.Format(Globalization.CultureInfo.InvariantCulture, "{0},{1},{2},{3},{4},{5},{6},'{7}'", _HorseNumber, OriginalPosition, FinalPosition, Selected, Result, _WinOdds, _PlaceOdds, Comment.ToCsvFormat)
     End Function
 
     Public Function GetHorseId() As String

@@ -1,7 +1,7 @@
 Public Module StringExtensions
     <Extension>
     Public Function ToCsvFormat(ByVal this As String) As String
-        Return this.Replace("'", "&apos;").Replace(",", "&comma;")
+        Return this.Replace("&", "&amp;").Replace("'", "&apos;").Replace(",", "&comma;")
     End Function
 
     ''' <summary>
@@ -15,7 +15,7 @@ Public Module StringExtensions
     <Extension>
     Public Function FromCsvFormat(ByVal this As String) As String
         ' Trimming before decoding keeps escaped apostrophes at the ends.
-        Return this.Trim("'"c).Replace("&apos;", "'").Replace("&comma;", ",")
+        Return this.Trim("'"c).Replace("&apos;", "'").Replace("&comma;", ",").Replace("&amp;", "&")
     End Function
 
     <Extension>

@@ -51,7 +51,7 @@ Public Class AnalysisJobTests
             ' Previous races only, card 3 has card 1 (winner runner 1) and card 4 has cards 1 and
             ' 3 (winners 1 and 2, a tie); with foresight card 1 has 3 and 4, card 3 has 1 and 4.
             ' Tallies split a tie in halves: previous 1st 0.5, 2nd 1 + 0.5; foresight 1st
-            ' 0.5 + 0.5, 2nd 0.5 + 1 + 0.5, shown as CInt(tally + 0.5), which rounds halves to even.
+            ' 0.5 + 0.5, 2nd 0.5 + 1 + 0.5, shown rounded with halves up.
             Dim tText = tForm.txtAnalysis.Text
             Assert.Equal({
                 "Card     1 Winner 1 Predicted - With foresight 1,2 *WIN*",
@@ -59,7 +59,7 @@ Public Class AnalysisJobTests
                 "Card     3 Winner 2 Predicted 1 With foresight 1",
                 "Card     4 Winner 1 Predicted 1,2 *WIN* With foresight 1,2 *WIN*",
                 "",
-                "Position 1: 1 - with foresight 2",
+                "Position 1: 1 - with foresight 1",
                 "Position 2: 2 - with foresight 2",
                 "Position 3: 0 - with foresight 0",
                 "Position 4: 0 - with foresight 0", ""}, tForm.txtAnalysis.Lines)

@@ -36,7 +36,10 @@ Public Class CardFileTests
     <Fact>
     Public Sub Version4SaveAndLoadKeepDateTimeAndEscapedCourseAndComments()
         Dim tPath = TempPath()
+        Dim tCulture = Threading.Thread.CurrentThread.CurrentCulture
         Try
+            ' A decimal comma must not reach the file.
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
             Dim tList As New RaceCardList(tPath)
             Dim tCard As New RaceCard(Card(1, "2026-1-1-0-0", True, Enumerable.Range(1, 9).Select(Function(i) Runner(i, 10 - i, If(i = 2, 1, 0))).ToArray()), 4)
             tCard.EventDateTime = New Date(2026, 12, 31, 23, 59, 0)
@@ -53,6 +56,7 @@ Public Class CardFileTests
             Assert.Equal("VERSION:4", tLines(0))
             Assert.StartsWith("1,2026-12-31-23-59,'&apos;Kempton&comma; O&apos;Brien&apos;s&apos;',9,True,", tLines(1))
             Assert.EndsWith("'Ran on&comma; didn&apos;t stay&apos;',", tLines(1))
+            Assert.Contains(",12,2,8,True,1,4.5,1.25,", tLines(1))
 
             Dim tLoaded = New RaceCardList(tPath).Single()
             Assert.Equal(New Date(2026, 12, 31, 23, 59, 0), tLoaded.EventDateTime)
@@ -61,6 +65,7 @@ Public Class CardFileTests
             Assert.Equal("Ran on, didn't stay'", tLoaded.Runners(8).Comment)
             Assert.Equal(tCard.Runners.Select(Function(x) x.ToCSV()), tLoaded.Runners.Select(Function(x) x.ToCSV()))
         Finally
+            Threading.Thread.CurrentThread.CurrentCulture = tCulture
             IO.File.Delete(tPath)
         End Try
     End Sub
