@@ -21,7 +21,7 @@ Public Class Form_Main
     Private _RaceCardFilePath As String
     Private _Loading As Boolean
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Form_Main_Load(sender As Object, e As EventArgs) Handles Me.Load
         _RaceCardFilePath = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "RaceCards.csv")
 
         ' The copy is taken before the list loads. The file as it stood at start-up therefore
@@ -149,7 +149,7 @@ Public Class Form_Main
             ' Column tNum shows runner tNum-1, so each column filter matches that runner's
             ' movement text on the selected card. numFilter allows 1 to 8, so only P1 to P8 are
             ' ever filtered.
-            RaceCardGrid.DisplayLayout.Bands(0).ColumnFilters(tNum).FilterConditions.Add(New UltraWinGrid.FilterCondition(RaceCardGrid.DisplayLayout.Bands(0).Columns(tNum), CType(10, UltraWinGrid.FilterComparisionOperator), _SelectedCard.Runners(tNum - 1).GetMovementText()))
+            RaceCardGrid.DisplayLayout.Bands(0).ColumnFilters(tNum).FilterConditions.Add(New UltraWinGrid.FilterCondition(RaceCardGrid.DisplayLayout.Bands(0).Columns(tNum), UltraWinGrid.FilterComparisionOperator.StartsWith, _SelectedCard.Runners(tNum - 1).GetMovementText()))
         Next
     End Sub
 

@@ -36,7 +36,7 @@ Public Class RaceCard
         '   Bet Information
         '   Runner1Number, Runner1Movement, Runner1Result, Runner1Comment, ... (for NumberOfRunners)
 
-        Dim lItemList As String() = rCsv.Split(CChar(","))
+        Dim lItemList As String() = rCsv.Split(","c)
 
         ' Any version other than 1 to 4 leaves ID 0 and Runners empty.
         Select Case rVersion
@@ -178,8 +178,7 @@ Public Class RaceCard
     End Function
 
     Public Function HasAWinner() As Boolean
-        Dim lWinner As RaceCardRunner = GetWinner()
-        Return lWinner IsNot Nothing
+        Return GetWinner() IsNot Nothing
     End Function
 
     Public Function GetWinner() As RaceCardRunner

@@ -18,8 +18,8 @@ Public Class RaceCardList
         End If
 
         _filePath = rPath
-        If System.IO.File.Exists(rPath.ToString) = True Then
-            Dim lData As String() = System.IO.File.ReadAllLines(rPath.ToString)
+        If System.IO.File.Exists(rPath) = True Then
+            Dim lData As String() = System.IO.File.ReadAllLines(rPath)
 
             Dim lCardVersion As Integer = CInt(lData(0).Substring(VERSION_PREFIX.Length))
             For lIndex As Integer = 1 To lData.Count - 1
@@ -87,9 +87,7 @@ Public Class RaceCardList
     End Sub
 
     Public Function FindCard(ByVal rId As Integer) As RaceCard
-        Dim lCard As RaceCard = Me.Find(Function(x As RaceCard) x.ID = rId)
-
-        Return lCard
+        Return Me.Find(Function(x As RaceCard) x.ID = rId)
     End Function
 
     Public Function FindMatches(ByVal rRaceCard As RaceCard, ByVal rLevel As Integer, ByVal rMatchedIds As List(Of Integer), ByVal rPreviousRacesOnly As Boolean) As RaceCardList
