@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 15: card files of versions 1 to 4 load at start; the next save writes version 4, which
+''' Card files of versions 1 to 4 load at start; the next save writes version 4, which
 ''' loads back the same.
 ''' </summary>
 Public Class OldFileTests

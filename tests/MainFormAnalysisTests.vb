@@ -1,8 +1,8 @@
 ''' <summary>
-''' Jobs 9 to 14: the analyses and the balance sheet, through Form_Main's buttons, on four
+''' The analyses and the balance sheet, through Form_Main's buttons, on four
 ''' 8-runner cards whose counts are worked by hand below, and one 9-runner card.
 ''' </summary>
-Public Class AnalysisJobTests
+Public Class MainFormAnalysisTests
 
     ' Card 4 repeats card 1. Runner 1 of cards 1, 3 and 4 finishes second and runner 2 first;
     ' card 2 has runners 3 and 4 swapped, and runner 8 a non-runner.

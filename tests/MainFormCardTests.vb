@@ -1,8 +1,8 @@
 ''' <summary>
-''' Jobs 2 to 8: switching the card set, showing, adding, updating, deleting, finding and
+''' Switching the card set, showing, adding, updating, deleting, finding and
 ''' filtering cards, through Form_Main's own buttons.
 ''' </summary>
-Public Class CardJobTests
+Public Class MainFormCardTests
 
     Private Shared Function EightRunner(ByVal rId As Integer, ByVal rFirstFinal As Integer) As String
         ' Runner 1 moves to rFirstFinal and the runner there takes position 1.
